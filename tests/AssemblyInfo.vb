@@ -1,0 +1,2 @@
+' The tests share one local server and one data folder.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
