@@ -1,8 +1,9 @@
 ''' <summary>
 ''' Starts the program's own console (its My.Forms default instance, as the program shows it) with
 ''' the exe folder as its data folder, and answers every modal dialog the program opens, so that no
-''' test waits on one: the password dialog gets the next of Passwords, UnregisterConfirm gets
-''' OK clicked when ConfirmUnregister, else Cancel, any other dialog is closed. Their names are kept in Dialogs.
+''' test waits on one: the password dialog gets the next of Passwords typed and OK clicked, UnregisterConfirm gets
+''' OK clicked when ConfirmUnregister, else Cancel, any other dialog is closed (Close from a timer leaves a
+''' modal form open under Mono, so its DialogResult is set). Their names are kept in Dialogs.
 ''' </summary>
 Public MustInherit Class ConsoleTest
     Implements IDisposable
@@ -60,20 +61,20 @@ Public MustInherit Class ConsoleTest
     End Sub
 
     Private Sub DialogWatch_Tick(sender As Object, e As EventArgs) Handles DialogWatch.Tick
-        For Each dialog In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible AndAlso Not Answered.Contains(f)).ToList()
-            Dialogs.Add(dialog.Name)
-            If TypeOf dialog Is ServerLoginForm Then
+        For Each dialog In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+            If Answered.Add(dialog) Then Dialogs.Add(dialog.Name)
+            If TypeOf dialog Is ServerLoginForm And Passwords.Count > 0 Then
                 Dim login = DirectCast(dialog, ServerLoginForm)
-                login.PasswordBox.Text = If(Passwords.Count > 0, Passwords.Dequeue(), "")
+                login.PasswordBox.Text = Passwords.Dequeue()
                 login.OKButton.PerformClick()
-                If login.Visible And Passwords.Count = 0 Then login.Close() ' no password left to type
+                If login.PasswordBox.Text = "" Then Continue For ' refused: the dialog stays open
             ElseIf TypeOf dialog Is UnregisterConfirm Then
                 Dim confirm = DirectCast(dialog, UnregisterConfirm)
                 Call If(ConfirmUnregister, confirm.OK_Button, confirm.Cancel_Button).PerformClick()
             Else
-                dialog.Close()
+                dialog.DialogResult = DialogResult.Cancel
             End If
-            If Not dialog.Visible Then Answered.Add(dialog)
+            Answered.Remove(dialog) ' closed: its next showing counts again
         Next
     End Sub
 
