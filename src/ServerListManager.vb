@@ -50,6 +50,7 @@ Public Class ServerListManager
         If Not (ServerLabel = "") And Not (ServerAddress = "") And Not (ServerUsername = "") And Not (ListTo.Items.Contains(ServerLabel)) Then
 
             Dim serverlist As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(DataFolder & "serverlist.txt", True) 'Start writing to the server list file
+            serverlist.NewLine = vbCrLf 'CR LF on every platform, as RemoveServer counts it
             serverlist.Write("startserver " & ServerLabel) 'Write the server label between indications
             serverlist.WriteLine()
             serverlist.Write("    address=" & ServerAddress)

@@ -30,4 +30,39 @@ Public Class ServerListTests
         Console.ServerList.SelectedItem = "beta"
         Assert.Equal({"beta", "b.example", "22", "bob"}, {Console.ServerLabelBox.Text, Console.ServerAddressBox.Text, Console.ServerPortBox.Text, Console.ServerUsernameBox.Text})
     End Sub
+
+    Private Sub AddServers(ParamArray labels As String())
+        For Each label In labels
+            FillServerBoxes(label, label & ".example", "22", "user")
+            Console.AddServer.PerformClick()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub RemoveServer_FirstThenLast_LeavesTheOtherWhole()
+        Start()
+        AddServers("a", "b", "c")
+        Console.ServerList.SelectedItem = "a"
+        Console.RemoveServer.PerformClick()
+        Console.ServerList.SelectedItem = "c"
+        Console.RemoveServer.PerformClick()
+        Assert.Equal(Block("b", "b.example", "user", "22"), File.ReadAllText(ServerListFile))
+        Assert.Equal({"b"}, Console.ServerList.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateServer_ListedLabelShowsFieldFill_NewLabelReplacesTheBlock()
+        Start()
+        AddServers("a", "b", "c")
+        Console.ServerList.SelectedItem = "b"
+        Console.ServerLabelBox.Text = "a"
+        Console.UpdateServer.PerformClick()
+        Assert.Equal({"FieldFill"}, Dialogs)
+        Console.ServerLabelBox.Text = "b2"
+        Console.ServerAddressBox.Text = "new.example"
+        Console.UpdateServer.PerformClick()
+        Assert.Equal(Block("a", "a.example", "user", "22") & Block("c", "c.example", "user", "22") & Block("b2", "new.example", "user", "22"), File.ReadAllText(ServerListFile))
+        Assert.Equal({"a", "b2", "c"}, Console.ServerList.Items.Cast(Of String))
+        Assert.Single(Dialogs)
+    End Sub
 End Class
