@@ -65,9 +65,8 @@ Public Class ServerListManager
             serverlist.Close() 'End writing to the file
 
             UpdateServerList(ListTo)
-            ' New blocks are appended to the end of the file, so the new server is the last list
-            ' item.
-            ListTo.SetSelected(ListTo.Items.Count - 1, True)
+            ' The list is sorted, so the new server is looked up by its label.
+            ListTo.SetSelected(ListTo.Items.IndexOf(ServerLabel), True)
 
 
         Else : FieldFill.ShowDialog()

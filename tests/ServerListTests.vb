@@ -16,11 +16,14 @@ Public Class ServerListTests
 
     <Fact>
     Public Sub AddServer_WritesBlockListsAndSelectsIt()
-        Start()
+        Dim saved = Block("zulu", "z.example", "zed", "22")
+        Start(saved)
         FillServerBoxes("local", "127.0.0.1", "2222", "murmuradmin")
         Console.AddServer.PerformClick()
-        Assert.Equal(Block("local", "127.0.0.1", "murmuradmin", "2222").Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries), File.ReadAllLines(ServerListFile))
+        Assert.Equal(saved & Block("local", "127.0.0.1", "murmuradmin", "2222"), File.ReadAllText(ServerListFile))
+        Assert.Equal({"local", "zulu"}, Console.ServerList.Items.Cast(Of String))
         Assert.Equal("local", Console.ServerList.SelectedItem)
+        Assert.Equal("127.0.0.1", Console.ServerAddressBox.Text)
         Assert.Empty(Dialogs)
     End Sub
 
