@@ -5,7 +5,7 @@ Public Class MurmurAdminConsole
     Public ConnectedServerUserName As String = ""
     Public ConnectedServerPassword As String = ""
     Public ConnectedServerAddress As String = ""
-    Public ConnectedServerPort As String = ""
+    Public ConnectedServerPort As Integer = 0
     Public ConnectedServerBus As String = "system"
     Public ConnectedServerNumber As Integer = 1
     Public CurrentlyConnected As Boolean = False
