@@ -151,6 +151,7 @@ Public Class SSHManager
         ' emptyoutputpart.txt from the working directory.
         Do
             Condition = 0
+            GroupOfOneHundredIndexes = "" 'each request asks for its own batch of 100
             Do Until Condition > 99
                 ' Each pass appends indexes i*100 through i*100+99, each followed by a comma,
                 ' after the "array:int32:" that ends BaseCommand.
