@@ -32,6 +32,10 @@ Public Class MurmurAdminConsole
         EditPlayerNameBox.Width = ViewEditPlayersSplit.Panel2.Width - EditPlayerNameBox.Location.X - 5
         EditPlayerPasswordBox.Width = ViewEditPlayersSplit.Panel2.Width - EditPlayerPasswordBox.Location.X - 5
     End Sub
+    Private Sub Tabs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tabs.SelectedIndexChanged
+        'Mono does not paint the form again when the tab changes, so repaint it to size the shown tab's boxes
+        Me.Refresh()
+    End Sub
     Private Sub AddServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddServer.Click
         'Look out, this is really complicated... NO, I'm joking. It's just a call to the AddServer function in the ServerListManager
         Dim manager As New ServerListManager

@@ -1,0 +1,18 @@
+Public Class LayoutTests
+    Inherits ConsoleTest
+
+    <Fact>
+    Public Sub ShownTab_StretchesItsBoxesToThePanelEdgeLess5()
+        Start()
+        Console.Tabs.SelectTab(Console.ViewEditPlayers)
+        Application.DoEvents()
+        Dim box = Console.EditPlayerNameBox
+        Assert.InRange(box.Width, 1, Integer.MaxValue)
+        Assert.Equal(Console.ViewEditPlayersSplit.Panel2.Width - box.Location.X - 5, box.Width)
+        Console.Tabs.SelectTab(Console.ServerDetails)
+        Application.DoEvents()
+        box = Console.ServerLabelBox
+        Assert.InRange(box.Width, 1, Integer.MaxValue)
+        Assert.Equal(Console.ServerDetailsSplit.Panel2.Width - box.Location.X - 5, box.Width)
+    End Sub
+End Class
