@@ -1,9 +1,10 @@
 ''' <summary>
 ''' Starts the program's own console (its My.Forms default instance, as the program shows it) with
 ''' the exe folder as its data folder, and answers every modal dialog the program opens, so that no
-''' test waits on one: the password dialog gets the next of Passwords typed and OK clicked, UnregisterConfirm gets
-''' OK clicked when ConfirmUnregister, else Cancel, any other dialog is closed (Close from a timer leaves a
-''' modal form open under Mono, so its DialogResult is set). Their names are kept in Dialogs.
+''' test waits on one: the password dialog gets the next of Passwords typed and OK clicked,
+''' UnregisterConfirm gets OK clicked when ConfirmUnregister, else Cancel, and any other dialog is
+''' closed (Close from a timer leaves a modal form open under Mono, so its DialogResult is set).
+''' Their names are kept in Dialogs.
 ''' </summary>
 Public MustInherit Class ConsoleTest
     Implements IDisposable
@@ -53,10 +54,10 @@ Public MustInherit Class ConsoleTest
         Console.ServerUsernameBox.Text = user
     End Sub
 
-    ''' <summary>Connect To Server against the local server, typing password into the dialog.</summary>
-    Protected Sub Connect(Optional password As String = LocalPassword)
+    ''' <summary>Connect To Server against the local server, typing its password into the dialog.</summary>
+    Protected Sub Connect()
         FillServerBoxes("local", LocalAddress, LocalPort, LocalUser)
-        Passwords.Enqueue(password)
+        Passwords.Enqueue(LocalPassword)
         Console.ConnectToServer.PerformClick()
     End Sub
 
