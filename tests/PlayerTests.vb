@@ -14,8 +14,19 @@ Public Class PlayerTests
         End Using
     End Function
 
-    Private Function Register(name As String) As Integer
+    ''' <summary>Takes name for this test; a leftover of an aborted run is unregistered first.</summary>
+    Private Sub Own(name As String)
         Created.Add(name)
+        Unregister(name)
+    End Sub
+
+    Private Shared Sub Unregister(name As String)
+        Dim id = IdOf(name)
+        If id > 0 Then Bus("unregisterPlayer", "int32:" & id)
+    End Sub
+
+    Private Function Register(name As String) As Integer
+        Own(name)
         Return IdIn(Bus("registerPlayer", "string:" & name))
     End Function
 
@@ -34,9 +45,7 @@ Public Class PlayerTests
 
     Public Overrides Sub Dispose()
         MyBase.Dispose()
-        For Each id In Created.Select(AddressOf IdOf).Where(Function(found) found > 0)
-            Bus("unregisterPlayer", "int32:" & id)
-        Next
+        Created.ForEach(AddressOf Unregister)
     End Sub
 
     <Fact>
@@ -97,7 +106,7 @@ Public Class PlayerTests
 
     <Fact>
     Public Sub AddPlayer_RegistersNameEmailAndPassword()
-        Created.Add("testcarol")
+        Own("testcarol")
         Start()
         Connect()
         Console.EditPlayerNameBox.Text = "testcarol"
@@ -113,7 +122,7 @@ Public Class PlayerTests
 
     <Fact>
     Public Sub AddPlayer_NotConnectedOrAnEmptyField_ShowsItsDialogAndRegistersNothing()
-        Created.Add("testdave")
+        Own("testdave")
         Start()
         Console.Tabs.SelectTab(Console.ViewEditPlayers)
         Console.EditPlayerNameBox.Text = "testdave"
@@ -135,7 +144,7 @@ Public Class PlayerTests
     <Fact>
     Public Sub EditPlayer_SetsTheNewNameEmailAndPassword()
         Dim id = Register("testerin")
-        Created.Add("testerin2")
+        Own("testerin2")
         Start()
         Connect()
         Console.PlayerList.SelectedItem = "testerin"
