@@ -43,7 +43,7 @@ Partial Class FieldFill
         Me.FieldFillMessage.Name = "FieldFillMessage"
         Me.FieldFillMessage.Size = New System.Drawing.Size(404, 16)
         Me.FieldFillMessage.TabIndex = 1
-        Me.FieldFillMessage.Text = "Please fill in every field, with a server label not already listed."
+        Me.FieldFillMessage.Text = "Please fill in every field. A server label can be listed only once."
         '
         'FieldFill
         '

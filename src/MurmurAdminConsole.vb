@@ -32,8 +32,8 @@ Public Class MurmurAdminConsole
         EditPlayerNameBox.Width = ViewEditPlayersSplit.Panel2.Width - EditPlayerNameBox.Location.X - 5
         EditPlayerPasswordBox.Width = ViewEditPlayersSplit.Panel2.Width - EditPlayerPasswordBox.Location.X - 5
     End Sub
-    Private Sub Tabs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tabs.SelectedIndexChanged
-        'Mono does not paint the form again when the tab changes, so repaint it to size the shown tab's boxes
+    Private Sub Tabs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tabs.SelectedIndexChanged, Me.Shown, Me.Resize
+        'Mono does not paint the form again when it is first shown, resized or its tab changes, so repaint it to size the shown tab's boxes
         Me.Refresh()
     End Sub
     Private Sub AddServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddServer.Click
