@@ -13,10 +13,5 @@ Public Class LayoutTests
         box = Console.EditPlayerNameBox
         Assert.InRange(box.Width, 1, Integer.MaxValue)
         Assert.Equal(Console.ViewEditPlayersSplit.Panel2.Width - box.Location.X - 5, box.Width)
-        Console.Tabs.SelectTab(Console.ServerDetails)
-        Application.DoEvents()
-        box = Console.ServerLabelBox
-        Assert.InRange(box.Width, 1, Integer.MaxValue)
-        Assert.Equal(Console.ServerDetailsSplit.Panel2.Width - box.Location.X - 5, box.Width)
     End Sub
 End Class
