@@ -18,7 +18,10 @@ Public Class SSHManager
         ' The whole remote command is one local argument, and the remote shell splits it, which is
         ' why the user-supplied pieces inside are ShellQuote'd. The port is an Integer and needs
         ' no quoting.
-        PlinkStart.Arguments = "-pw " & QuoteArgument(password) & " -ssh " & QuoteArgument(username & "@" & serveraddress) & " -P " & serverport.ToString & " " & QuoteArgument(commandtosend)
+        ' The password reaches plink in a file only this user can read, not on its command line.
+        Dim PasswordFile As String = Path.GetTempFileName()
+        File.WriteAllText(PasswordFile, password)
+        PlinkStart.Arguments = "-pwfile " & QuoteArgument(PasswordFile) & " -ssh " & QuoteArgument(username & "@" & serveraddress) & " -P " & serverport.ToString & " " & QuoteArgument(commandtosend)
         PlinkStart.UseShellExecute = False
         PlinkStart.CreateNoWindow = True
         PlinkStart.RedirectStandardOutput = True
@@ -55,6 +58,7 @@ Public Class SSHManager
             PlinkOutput = OutputReader.Result
             PlinkProcess.Close()
         End If
+        File.Delete(PasswordFile)
 
         My.Computer.FileSystem.WriteAllText(datafolder & "returnedoutput.txt", PlinkOutput, False)
         Dim servreturn As String

@@ -33,10 +33,19 @@ Public Class DialogTests
         Start()
         Dim seen As String = Nothing
         Dim splash = Murmur_Admin.My.MyProject.Forms.LoadSplash
-        AddHandler splash.VisibleChanged, Sub() If splash.Visible Then seen = splash.LoadingBox.Text
+        Dim plinkArguments As New List(Of String)
+        AddHandler splash.VisibleChanged, Sub()
+                                              If Not splash.Visible Then Return
+                                              seen = splash.LoadingBox.Text
+                                              For Each plink In Diagnostics.Process.GetProcessesByName("plink")
+                                                  plinkArguments.AddRange(File.ReadAllText("/proc/" & plink.Id & "/cmdline").Split(ChrW(0)))
+                                              Next
+                                          End Sub
         Dim id = New SSHManager().UsernameToInfo(LocalUser, LocalPassword, LocalAddress, LocalPort, "SuperUser", 0)
         Assert.Equal(0, Convert.ToInt32(id))
         Assert.Equal("Loading...", seen)
+        Assert.Contains(LocalUser & "@" & LocalAddress, plinkArguments)
+        Assert.DoesNotContain(LocalPassword, plinkArguments)
         Assert.Equal(Console.Location, splash.Location)
         Assert.True(splash.IsDisposed)
     End Sub
