@@ -62,7 +62,7 @@ Public Class MurmurAdminConsole
     Private Sub ServerList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServerList.SelectedIndexChanged
         'PopulateFields fills in our boxes, by reading from the serverlist file. It takes a function with the name (ServerList.SelectedItem) as the key
         Dim manager As New ServerListManager
-        If ServerList.SelectedItem.ToString <> "" Then
+        If Convert.ToString(ServerList.SelectedItem) <> "" Then
             manager.PopulateFields(Convert.ToString(ServerList.SelectedItem), ServerLabelBox, ServerAddressBox, ServerPortBox, ServerUsernameBox)
         End If
     End Sub
@@ -77,9 +77,9 @@ Public Class MurmurAdminConsole
     Private Sub UpdateServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateServer.Click
         'Checks if any fields are empty, if not, updates the server by removing the server, and then adding the new server.
         Dim manager As New ServerListManager
-        ' The label must not already be in the list, so no two entries share a label. The old
-        ' entry is removed before the new one is added.
-        If ServerLabelBox.Text <> "" And ServerAddressBox.Text <> "" And ServerUsernameBox.Text <> "" And ServerList.Items.Contains(ServerLabelBox.Text) = False Then
+        ' The label must be the selected server's own or not already in the list, so no two
+        ' entries share a label. The old entry is removed before the new one is added.
+        If ServerLabelBox.Text <> "" And ServerAddressBox.Text <> "" And ServerUsernameBox.Text <> "" And (ServerList.Items.Contains(ServerLabelBox.Text) = False Or ServerLabelBox.Text = Convert.ToString(ServerList.SelectedItem)) Then
             manager.RemoveServer(Convert.ToString(ServerList.SelectedItem), ServerList)
             manager.AddServer(ServerLabelBox.Text, ServerAddressBox.Text, ServerUsernameBox.Text, ServerPortBox.Text, ServerList)
         Else

@@ -83,13 +83,15 @@ Public Class ServerListManager
 
         Dim SearchString As String = My.Computer.FileSystem.ReadAllText(DataFolder & "serverlist.txt") 'puts the contents of the file into a string
 
-        ' If the label is not in the file, IndexOf gives -1 and the Remove below throws.
-        Dim StartOfBlock As Integer = SearchString.IndexOf("startserver " & ServerLabel) 'get the index of the start of the block to remove
-        Dim EndOfBlock As Integer = SearchString.IndexOf("endserver " & ServerLabel) 'get the index of the end of the block to remove
+        ' Each search takes the whole line with its CR LF, so label "a" doesn't match "ab". A label
+        ' that is not in the file, such as "" when nothing is selected, leaves the file as it is.
+        Dim StartOfBlock As Integer = SearchString.IndexOf("startserver " & ServerLabel & vbCrLf) 'get the index of the start of the block to remove
+        If StartOfBlock = -1 Then Exit Sub
+        Dim EndOfBlock As Integer = SearchString.IndexOf("endserver " & ServerLabel & vbCrLf) 'get the index of the end of the block to remove
         Dim End_startserver As String = "endserver " & ServerLabel 'find how many index points 'endserver thisserver' takes up
         Dim NumberOfIndex As Integer = End_startserver.Length
 
-        ' Removes from the first "startserver <label>" through "endserver <label>" plus 2 for the
+        ' Removes from "startserver <label>" through "endserver <label>" plus 2 for the
         ' CR LF the writer added. For label "a" with "endserver a" at index 40, that is 40 + 11 +
         ' 2 = 53 characters from index 0.
         SearchString = SearchString.Remove(StartOfBlock, EndOfBlock - StartOfBlock + NumberOfIndex + 2) ' remove the block of server info plus the last index space, plus 2 'next line' characters
@@ -107,10 +109,10 @@ Public Class ServerListManager
 
 
         Dim readline As String = "ThisIsAPlaceholderLine" 'we need a placeholder string to start from
-        ' Lines under 12 characters are skipped; any other line stops the loop when its text after
-        ' the first 12 characters equals the label. If nothing matches, ReadLine returns Nothing
-        ' at end of file and the Length call throws.
-        Do While readline.Length < 12 OrElse Not readline.Remove(0, 12) = ListItemFrom 'While there is no complete search
+        ' Only the whole line "startserver <label>" stops the loop, so an address line that reads
+        ' as the label doesn't. If nothing matches, ReadLine returns Nothing at end of file and the
+        ' Equals call throws.
+        Do While Not readline.Equals("startserver " & ListItemFrom) 'While there is no complete search
             readline = serverlist.ReadLine 'begin reading to the first line
         Loop 'this should leave readline as the line that starts a block, found by the name of the selected server
 

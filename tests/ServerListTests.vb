@@ -29,9 +29,12 @@ Public Class ServerListTests
 
     <Fact>
     Public Sub SelectServer_FillsTheBoxes()
-        Start(Block("alpha", "a.example", "al", "2200") & Block("beta", "b.example", "bob", "22"))
+        ' alpha's address line reads as the label beta and must not be taken for beta's block.
+        Start(Block("alpha", "beta", "al", "2200") & Block("beta", "b.example", "bob", "22"))
         Console.ServerList.SelectedItem = "beta"
         Assert.Equal({"beta", "b.example", "22", "bob"}, {Console.ServerLabelBox.Text, Console.ServerAddressBox.Text, Console.ServerPortBox.Text, Console.ServerUsernameBox.Text})
+        Console.ServerList.ClearSelected()
+        Assert.Equal("b.example", Console.ServerAddressBox.Text)
     End Sub
 
     Private Sub AddServers(ParamArray labels As String())
@@ -44,13 +47,14 @@ Public Class ServerListTests
     <Fact>
     Public Sub RemoveServer_FirstThenLast_LeavesTheOtherWhole()
         Start()
-        AddServers("a", "b", "c")
+        AddServers("ab", "a", "b", "c")
         Console.ServerList.SelectedItem = "a"
         Console.RemoveServer.PerformClick()
         Console.ServerList.SelectedItem = "c"
         Console.RemoveServer.PerformClick()
-        Assert.Equal(Block("b", "b.example", "user", "22"), File.ReadAllText(ServerListFile))
-        Assert.Equal({"b"}, Console.ServerList.Items.Cast(Of String))
+        Console.RemoveServer.PerformClick() ' nothing is selected now
+        Assert.Equal(Block("ab", "ab.example", "user", "22") & Block("b", "b.example", "user", "22"), File.ReadAllText(ServerListFile))
+        Assert.Equal({"ab", "b"}, Console.ServerList.Items.Cast(Of String))
     End Sub
 
     <Fact>
@@ -66,6 +70,10 @@ Public Class ServerListTests
         Console.UpdateServer.PerformClick()
         Assert.Equal(Block("a", "a.example", "user", "22") & Block("c", "c.example", "user", "22") & Block("b2", "new.example", "user", "22"), File.ReadAllText(ServerListFile))
         Assert.Equal({"a", "b2", "c"}, Console.ServerList.Items.Cast(Of String))
+        Console.ServerList.SelectedItem = "a"
+        Console.ServerUsernameBox.Text = "admin"
+        Console.UpdateServer.PerformClick()
+        Assert.Equal(Block("c", "c.example", "user", "22") & Block("b2", "new.example", "user", "22") & Block("a", "a.example", "admin", "22"), File.ReadAllText(ServerListFile))
         Assert.Single(Dialogs)
     End Sub
 End Class
