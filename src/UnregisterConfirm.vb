@@ -7,6 +7,8 @@ Public Class UnregisterConfirm
             Dim PlayerID As Integer = Convert.ToInt32(SSHShell.UsernameToInfo(MurmurAdminConsole.ConnectedServerUserName, MurmurAdminConsole.ConnectedServerPassword, MurmurAdminConsole.ConnectedServerAddress, MurmurAdminConsole.ConnectedServerPort, MurmurAdminConsole.PlayerList.SelectedItem, 0))
             SSHShell.DeletePlayer(MurmurAdminConsole.ConnectedServerUserName, MurmurAdminConsole.ConnectedServerPassword, MurmurAdminConsole.ConnectedServerAddress, MurmurAdminConsole.ConnectedServerPort, PlayerID)
             MurmurAdminConsole.RefreshPlayerList()
+        ElseIf MurmurAdminConsole.CurrentlyConnected Then
+            FieldFill.ShowDialog() 'connected, but no player selected
         Else
             ' Also reached with a player selected but no connection.
             ConnectToAServer.ShowDialog()
