@@ -10,10 +10,10 @@ Public Class UnregisterConfirm
         ElseIf MurmurAdminConsole.CurrentlyConnected Then
             FieldFill.ShowDialog() 'connected, but no player selected
         Else
-            ' Also reached with a player selected but no connection.
+            ' Reached with no connection, whether or not a player is selected.
             ConnectToAServer.ShowDialog()
         End If
-        ' Runs on both branches, so the delete is not retried after connecting.
+        ' Runs on every branch, so the delete is not retried after connecting.
         Me.Close()
     End Sub
 
