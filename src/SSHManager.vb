@@ -26,8 +26,6 @@ Public Class SSHManager
         PlinkStart.CreateNoWindow = True
         PlinkStart.RedirectStandardOutput = True
 
-        Dim i As Integer = 1
-
         Dim PlinkProcess As Process = Nothing
         Try
             PlinkProcess = Process.Start(PlinkStart) 'Run plink so we can use it's listed functions...
@@ -47,9 +45,7 @@ Public Class SSHManager
 
                 LoadSplash.Location = MurmurAdminConsole.Location
                 LoadSplash.Refresh()
-                LoadSplash.Focus()
-
-                i += 1 'Loading box will stay up until plink has finished its work
+                LoadSplash.Focus() 'Loading box will stay up until plink has finished its work
 
             Loop 'from here on, plink has finished and we can start working with its output
 
@@ -61,14 +57,12 @@ Public Class SSHManager
         File.Delete(PasswordFile)
 
         My.Computer.FileSystem.WriteAllText(datafolder & "returnedoutput.txt", PlinkOutput, False)
-        Dim servreturn As String
 
         ' Empty output, including the case where plink could not start, is treated as a lost
         ' connection. The console is reset, the connect dialog is shown and "" is returned, and
         ' callers check for that.
         If My.Computer.FileSystem.FileExists(datafolder & "returnedoutput.txt") = True And Not My.Computer.FileSystem.ReadAllText(datafolder & "returnedoutput.txt") = "" Then
-            servreturn = My.Computer.FileSystem.ReadAllText(datafolder & "returnedoutput.txt")
-            Return servreturn
+            Return My.Computer.FileSystem.ReadAllText(datafolder & "returnedoutput.txt")
 
         Else : MurmurAdminConsole.CurrentlyConnected = False
             MurmurAdminConsole.ConnectedServer = ""

@@ -102,7 +102,6 @@ Public Class ServerListManager
     End Sub
 
     Public Sub PopulateFields(ByVal ListItemFrom As String, ByVal LabelField As TextBox, ByVal AddressField As TextBox, ByVal PortField As TextBox, ByVal UsernameField As TextBox)
-        Dim ThisServerName As String = ListItemFrom
         Dim CurrentDirectory As String = My.Computer.FileSystem.CurrentDirectory
         Dim DataFolder As String = CurrentDirectory & "/data/"
         Dim serverlist As StreamReader = My.Computer.FileSystem.OpenTextFileReader(DataFolder & "serverlist.txt") 'Start reading to the server list file
