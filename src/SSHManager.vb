@@ -129,7 +129,7 @@ Public Class SSHManager
         ' filled.
         Dim BaseCommand As String = "dbus-send " & ShellQuote("--" & MurmurAdminConsole.ServerBusBox.Text) & " --print-reply --dest=net.sourceforge.mumble.murmur --type=method_call /" & MurmurAdminConsole.VserverNumber.Value.ToString & " net.sourceforge.mumble.Murmur.getPlayerNames array:int32:"
         'BaseCommand is the default dbus command, it's ammended to represent each player (and later used on the servers reply)
-        Dim datafolder As String = My.Computer.FileSystem.CurrentDirectory
+        Dim CurrentDirectory As String = My.Computer.FileSystem.CurrentDirectory
 
         'Set up each batch of 100 users to be requested
         Dim GroupOfOneHundredIndexes As String = ""
@@ -165,7 +165,7 @@ Public Class SSHManager
             If SeverReturned = "" Then 'Error, give blank array
                 Return blankarray
 
-            ElseIf SeverReturned.Contains(My.Computer.FileSystem.ReadAllText(datafolder & "\emptyoutputpart.txt")) Then
+            ElseIf SeverReturned.Contains(My.Computer.FileSystem.ReadAllText(CurrentDirectory & "\emptyoutputpart.txt")) Then
                 'No more players to tell from, output the list
                 ReDim Preserve PlayerNames(0 To PlayerNames.Length - 2) 'the last player will usualy be a repeat, removing extra recorded username
                 ' PlayerNames always ends with one unfilled slot added after each stored name; the
